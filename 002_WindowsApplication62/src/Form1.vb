@@ -153,9 +153,9 @@ Public Class Form1
             Dim adir As String '保存先ディレクトリ
             If System.IO.Directory.Exists(TextBox2.Text) Then
                 '指定ディレクトリが存在していた場合
-                adir = TextBox2.Text & "\\" & st & sname
+                adir = Path.Combine(TextBox2.Text, st & sname)
             Else
-                adir = TextBox2.Text & "\\" & st & sname
+                adir = Path.Combine(TextBox2.Text, st & sname)
             End If
 
             ' 元画像をPictureBoxに表示
