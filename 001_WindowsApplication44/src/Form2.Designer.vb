@@ -31,7 +31,6 @@ Partial Class Form2
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(200, 24)
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "ぐらたん Ver1.01"
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Button1
