@@ -99,6 +99,15 @@ Public Class EditorTests
     End Sub
 
     <Test>
+    Public Sub PictureWiderThanThePanelStartsAtItsLeftEdge()
+        picture = MakeImage(picture, f.Panel1.Width + 100, 10)
+        OpenPicture()
+        Assert.That(f.PictureBox1.Left, [Is].EqualTo(0))
+        f.Width -= 40
+        Assert.That(f.PictureBox1.Left, [Is].EqualTo(0))
+    End Sub
+
+    <Test>
     Public Sub ResizeToZeroOrCancelLeavesThePicture()
         OpenPicture()
         Answer(Sub() f.MenuItem22.PerformClick(), Sub(d)
@@ -170,6 +179,9 @@ Public Class EditorTests
             Assert.That(New Bitmap(file).RawFormat, [Is].EqualTo(kind))
             Assert.That(f.StatusBarPanel2.Text, [Is].EqualTo(file))
         Next
+        Dim upper As String = Path.Combine(dir, "U.PNG")
+        Answer(Sub() f.MenuItem5.PerformClick(), PickFile(upper))
+        Assert.That(New Bitmap(upper).RawFormat, [Is].EqualTo(Imaging.ImageFormat.Png))
     End Sub
 
     <TestCase("MenuItem25", 16)>
@@ -177,10 +189,12 @@ Public Class EditorTests
     <TestCase("MenuItem27", 64)>
     <TestCase("MenuItem29", 128)>
     <TestCase("MenuItem21", 0)>
+    <TestCase("MenuItem5", 0)>
     Public Sub SaveAsIcon(ByVal name As String, ByVal side As Integer)
         OpenPicture()
         Dim file As String = Path.Combine(dir, "i.ico")
         Answer(Sub() Click(name), PickFile(file))
+        Assert.That(New Bitmap(file).RawFormat, [Is].EqualTo(Imaging.ImageFormat.Icon))
         Assert.That(New Bitmap(file).Size, [Is].EqualTo(If(side = 0, New Size(6, 3), New Size(side, side))))
         Assert.That(f.PictureBox1.Image.Size, [Is].EqualTo(New Size(6, 3)))
     End Sub

@@ -103,8 +103,8 @@ Partial Public Class Form1
                 PictureBox1.Image.Dispose()
             End If
             files = OpenFileDialog1.FileName
-            ' GDI+ keeps the source file open for as long as this Bitmap lives.
-            tmpbit = New Bitmap(files)
+            ' Decoded from a copy in memory, so the file stays free to be saved over.
+            tmpbit = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(files)))
             PictureBox1.Image = tmpbit
             Me.StatusBarPanel2.Text = files
             Dim files3 As New System.IO.FileInfo(files)
@@ -176,6 +176,31 @@ Partial Public Class Form1
         Next j
         Return Nothing
     End Function
+    'ICO形式で保存する関数(GDI+にはICOのエンコーダがないので、32bitのBMPを1枚入れて書く)
+    Private Shared Sub SaveIcon(ByVal bit As Bitmap, ByVal filename As String)
+        Dim w As New System.IO.BinaryWriter(System.IO.File.Create(filename))
+        Dim mask As Integer = ((bit.Width + 31) \ 32) * 4 * bit.Height
+        Dim size As Integer = 40 + bit.Width * bit.Height * 4 + mask
+        ' ICONDIR and its one entry (a side of 256 is written as 0), then where the image starts.
+        w.Write(New Byte() {0, 0, 1, 0, 1, 0, CByte(bit.Width Mod 256), CByte(bit.Height Mod 256), 0, 0, 1, 0, 32, 0})
+        w.Write(size)
+        w.Write(22)
+        ' BITMAPINFOHEADER; the height counts the colour rows and the mask rows.
+        w.Write(40)
+        w.Write(bit.Width)
+        w.Write(bit.Height * 2)
+        w.Write(CShort(1))
+        w.Write(CShort(32))
+        w.Write(New Byte(23) {})
+        ' Rows bottom up, each pixel as B, G, R, A; the mask stays clear, so the alpha decides.
+        For y As Integer = bit.Height - 1 To 0 Step -1
+            For x As Integer = 0 To bit.Width - 1
+                w.Write(bit.GetPixel(x, y).ToArgb())
+            Next
+        Next
+        w.Write(New Byte(mask - 1) {})
+        w.Close()
+    End Sub
 
     ''' <summary>
     ''' Centres the picture inside Panel1 when it is smaller than the panel, e.g. a 400-wide image
@@ -190,7 +215,7 @@ Partial Public Class Form1
             mijidsp = True
         End If
         If Panel1.Size.Height > PictureBox1.Image.Size.Height Then
-            Me.PictureBox1.Location = New Point((Panel1.Location.X + (Panel1.Size.Width - PictureBox1.Image.Size.Width) \ 2), (Panel1.Location.Y + (Panel1.Size.Height - PictureBox1.Image.Size.Height) \ 2))
+            Me.PictureBox1.Location = New Point((Panel1.Location.X + Math.Max(0, (Panel1.Size.Width - PictureBox1.Image.Size.Width) \ 2)), (Panel1.Location.Y + (Panel1.Size.Height - PictureBox1.Image.Size.Height) \ 2))
             mijidsp = True
         End If
         ' Only when both dimensions exceed the panel; one larger dimension is already handled
@@ -222,7 +247,7 @@ Partial Public Class Form1
             mijidsp = True
         End If
         If Panel1.Size.Height > PictureBox1.Image.Size.Height Then
-            Me.PictureBox1.Location = New Point(0 + (Panel1.Size.Width - PictureBox1.Image.Size.Width) \ 2, 0 + (Panel1.Size.Height - PictureBox1.Image.Size.Height) \ 2)
+            Me.PictureBox1.Location = New Point(0 + Math.Max(0, (Panel1.Size.Width - PictureBox1.Image.Size.Width) \ 2), 0 + (Panel1.Size.Height - PictureBox1.Image.Size.Height) \ 2)
             mijidsp = True
         End If
         If mijidsp = False Then
@@ -259,7 +284,7 @@ Partial Public Class Form1
     Private Sub Panel1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Panel1.DragDrop
         Dim files() As String
         files = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
-        tmpbit = New Bitmap(files(0))
+        tmpbit = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(files(0))))
         If sizec Then
             PictureBox1.Image.Dispose()
         End If
@@ -270,6 +295,7 @@ Partial Public Class Form1
         Me.StatusBarPanel3.Text = files3.Length.ToString + "Byte"
         MenuItem2.Enabled = True
         MenuItem5.Enabled = True
+        MenuItem6.Enabled = True
         sizec = True
         Me.PictureBox1.Cursor = Cursors.Cross
         Ren()
@@ -318,7 +344,7 @@ Partial Public Class Form1
                 ' Round-trips through the temporary BMP so the displayed bitmap no longer depends
                 ' on newBmp, which is disposed below.
                 PictureBox1.Image.Save(temp, ImageFormat.Bmp)
-                tmpbit = New Bitmap(temp)
+                tmpbit = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(temp)))
                 PictureBox1.Image = tmpbit
                 PictureBox1.Refresh()
                 Ren()
@@ -357,7 +383,7 @@ Partial Public Class Form1
             g.DrawString(mojif.Label3.Text, f, System.Drawing.Brushes.Black, 0, 0)
             PictureBox1.Image = tmpbit
             PictureBox1.Image.Save(temp, ImageFormat.Bmp)
-            tmpbit = New Bitmap(temp)
+            tmpbit = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(temp)))
             PictureBox1.Image = tmpbit
             f.Dispose()
             g.Dispose()
@@ -468,9 +494,9 @@ Partial Public Class Form1
                     fcolor.Dispose()
                     g.Dispose()
                     tfnt.Dispose()
-                    mojii.Dispose()
                     extt = False
                 End If
+                mojii.Dispose()
             End If
         End If
     End Sub
@@ -480,29 +506,29 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
-        ' The comparisons below are exact and lower-case; a name ending in ".PNG" or ".jpeg"
-        ' matches no branch and nothing is written.
+        ' The comparisons below ignore case; a name ending in ".jpeg" matches no branch and
+        ' nothing is written.
         SaveFileDialog1.Filter = "BMP形式|*.bmp|PNG形式|*.png|GIF形式|*.gif|JPEG形式|*.jpg"
         SaveFileDialog1.FileName = ""
         SaveFileDialog1.ShowDialog()
         If SaveFileDialog1.FileName <> "" Then
-            If System.IO.Path.GetExtension(SaveFileDialog1.FileName) = ".png" Then
+            If System.IO.Path.GetExtension(SaveFileDialog1.FileName).ToLowerInvariant() = ".png" Then
                 PictureBox1.Image.Save(SaveFileDialog1.FileName, ImageFormat.Png)
                 files = SaveFileDialog1.FileName
             End If
-            If System.IO.Path.GetExtension(SaveFileDialog1.FileName) = ".gif" Then
+            If System.IO.Path.GetExtension(SaveFileDialog1.FileName).ToLowerInvariant() = ".gif" Then
                 PictureBox1.Image.Save(SaveFileDialog1.FileName, ImageFormat.Gif)
                 files = SaveFileDialog1.FileName
             End If
-            If System.IO.Path.GetExtension(SaveFileDialog1.FileName) = ".bmp" Then
+            If System.IO.Path.GetExtension(SaveFileDialog1.FileName).ToLowerInvariant() = ".bmp" Then
                 PictureBox1.Image.Save(SaveFileDialog1.FileName, ImageFormat.Bmp)
                 files = SaveFileDialog1.FileName
             End If
-            If System.IO.Path.GetExtension(SaveFileDialog1.FileName) = ".ico" Then
-                PictureBox1.Image.Save(SaveFileDialog1.FileName, ImageFormat.Icon)
+            If System.IO.Path.GetExtension(SaveFileDialog1.FileName).ToLowerInvariant() = ".ico" Then
+                SaveIcon(PictureBox1.Image, SaveFileDialog1.FileName)
                 files = SaveFileDialog1.FileName
             End If
-            If System.IO.Path.GetExtension(SaveFileDialog1.FileName) = ".jpg" Then
+            If System.IO.Path.GetExtension(SaveFileDialog1.FileName).ToLowerInvariant() = ".jpg" Then
                 Dim jpgencpr As Imaging.EncoderParameters = New Imaging.EncoderParameters(1)
                 ' The quality is passed as a Long, the type the encoder's Quality parameter takes.
                 Dim ciToJpeg As Imaging.EncoderParameter = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CLng(jpegarc))
@@ -572,7 +598,7 @@ Partial Public Class Form1
         SaveFileDialog1.FileName = ""
         SaveFileDialog1.ShowDialog()
         If SaveFileDialog1.FileName <> "" Then
-            icobit.Save(SaveFileDialog1.FileName, ImageFormat.Icon)
+            SaveIcon(icobit, SaveFileDialog1.FileName)
         End If
         Ren_file()
         icobit.Dispose()
@@ -584,7 +610,7 @@ Partial Public Class Form1
         SaveFileDialog1.FileName = ""
         SaveFileDialog1.ShowDialog()
         If SaveFileDialog1.FileName <> "" Then
-            icobit.Save(SaveFileDialog1.FileName, ImageFormat.Icon)
+            SaveIcon(icobit, SaveFileDialog1.FileName)
         End If
         Ren_file()
         icobit.Dispose()
@@ -597,7 +623,7 @@ Partial Public Class Form1
         SaveFileDialog1.FileName = ""
         SaveFileDialog1.ShowDialog()
         If SaveFileDialog1.FileName <> "" Then
-            icobit.Save(SaveFileDialog1.FileName, ImageFormat.Icon)
+            SaveIcon(icobit, SaveFileDialog1.FileName)
         End If
         Ren_file()
         icobit.Dispose()
@@ -609,7 +635,7 @@ Partial Public Class Form1
         SaveFileDialog1.FileName = ""
         SaveFileDialog1.ShowDialog()
         If SaveFileDialog1.FileName <> "" Then
-            icobit.Save(SaveFileDialog1.FileName, ImageFormat.Icon)
+            SaveIcon(icobit, SaveFileDialog1.FileName)
         End If
         Ren_file()
         icobit.Dispose()
@@ -621,7 +647,7 @@ Partial Public Class Form1
         SaveFileDialog1.ShowDialog()
         If SaveFileDialog1.FileName <> "" Then
             ' Saves at the current pixel size with no resizing.
-            tmpbit.Save(SaveFileDialog1.FileName, ImageFormat.Icon)
+            SaveIcon(tmpbit, SaveFileDialog1.FileName)
             files = SaveFileDialog1.FileName
         End If
         Ren_file()
