@@ -35,8 +35,8 @@ Public Class ConverterTests
         Dim enter As DragEventArgs = Drop("a.png")
         Raise(f.ListBox3, "OnDragEnter", enter)
         Assert.That(enter.Effect, [Is].EqualTo(DragDropEffects.Copy))
-        Raise(f.ListBox3, "OnDragDrop", Drop("/x/a.png", "/x/b.txt", "/x/c.jpeg", "/x/d.gif", "/x/e.bmp", "/x/f.jpg"))
-        Assert.That(f.ListBox3.Items, [Is].EqualTo({"/x/a.png", "/x/c.jpeg", "/x/d.gif", "/x/e.bmp", "/x/f.jpg"}))
+        Raise(f.ListBox3, "OnDragDrop", Drop("/x/a.png", "/x/b.txt", "/x/c.jpeg", "/x/d.gif", "/x/e.bmp", "/x/f.jpg", "/x/G.JPG", "/x/h.Png"))
+        Assert.That(f.ListBox3.Items, [Is].EqualTo({"/x/a.png", "/x/c.jpeg", "/x/d.gif", "/x/e.bmp", "/x/f.jpg", "/x/G.JPG", "/x/h.Png"}))
     End Sub
 
     <Test>
@@ -72,7 +72,10 @@ Public Class ConverterTests
         f.ListBox2.SelectedIndex = 2
         f.CheckBox1.Checked = True
         f.TextBox2.Text = out
+        f.ListBox3.SelectedIndex = 0
+        Dim preview As Image = f.PictureBox1.Image
         f.Button2.PerformClick()
+        Assert.That(Function() preview.Width, Throws.ArgumentException, "the preview was not released")
         Assert.That(New Bitmap(Path.Combine(out, "sa.png")).Size, [Is].EqualTo(New Size(5, 3)))
         Assert.That(New Bitmap(Path.Combine(out, "sb.png")).RawFormat, [Is].EqualTo(Imaging.ImageFormat.Png))
         Assert.That(New Bitmap(Path.Combine(out, "sb.png")).Size, [Is].EqualTo(New Size(3, 2)))
@@ -113,6 +116,14 @@ Public Class ConverterTests
         Assert.That(results(0).Size, [Is].EqualTo(New Size(18, 14)))
         Assert.That(SamePixels(results(0), results(2)), [Is].False)
         Assert.That(SamePixels(results(1), results(2)), [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub ConvertCreatesAMissingFolder()
+        Raise(f.ListBox3, "OnDragDrop", Drop(MakeImage(Path.Combine(dir, "a.png"), 4, 3)))
+        f.TextBox2.Text = Path.Combine(out, "new")
+        f.Button2.PerformClick()
+        Assert.That(New Bitmap(Path.Combine(out, "new", "a.png")).Size, [Is].EqualTo(New Size(4, 3)))
     End Sub
 
     <Test>

@@ -119,7 +119,7 @@ Public Class Form1
         Dim count As Integer
         For count = 0 To fileName.Length() - 1
             '画像のみを読み込むようにする
-            If Regex.IsMatch(fileName(i), "\.(bmp|jpg|gif|bmp|jpeg|png)$") Then
+            If Regex.IsMatch(fileName(i), "\.(bmp|jpg|gif|bmp|jpeg|png)$", RegexOptions.IgnoreCase) Then
                 Me.StatusBarPanel2.Text = "画像検出：" & fileName(i)
                 Me.ListBox3.Items.Add(fileName(i))
                 Me.StatusBarPanel2.Text = "検出完了"
@@ -146,8 +146,9 @@ Public Class Form1
             '変換を行う
             Me.ListBox3.SetSelected(count - 1, True)
             Dim loadfile As String = Me.ListBox3.Text
+            ' メモリ上のコピーから読み込み、元ファイルに上書き保存できるようにする
             Dim bitmp As System.Drawing.Bitmap = _
-            New System.Drawing.Bitmap(loadfile)
+            New System.Drawing.Bitmap(New MemoryStream(File.ReadAllBytes(loadfile)))
             Dim sname As String = Path.GetFileName(loadfile) '先頭追加ファイル名
             Dim n As String = Path.GetDirectoryName(loadfile) '変換ファイルの所在
             Dim adir As String '保存先ディレクトリ
@@ -155,10 +156,15 @@ Public Class Form1
                 '指定ディレクトリが存在していた場合
                 adir = Path.Combine(TextBox2.Text, st & sname)
             Else
+                '指定ディレクトリが存在しない場合は作成する
+                Directory.CreateDirectory(TextBox2.Text)
                 adir = Path.Combine(TextBox2.Text, st & sname)
             End If
 
-            ' 元画像をPictureBoxに表示
+            ' 元画像をPictureBoxに表示(選択で読み込んだプレビューは解放)
+            If dispo = True Then
+                PictureBox1.Image.Dispose()
+            End If
             PictureBox1.Image = bitmp
 
             ' For example, photo.jpeg with save = "png" becomes photo.png in the chosen folder.
@@ -208,11 +214,14 @@ Public Class Form1
                 ' That way bitmp depends neither on newimage, disposed below, nor on fs, closed
                 ' next.
                 Dim fs As New FileStream(temp, FileMode.Open, FileAccess.Read)
-                bitmp = New System.Drawing.Bitmap(System.Drawing.Bitmap.FromStream(fs)) ' Bitmapオブジェクトにする
+                Dim fsimage As System.Drawing.Image = System.Drawing.Bitmap.FromStream(fs)
+                bitmp = New System.Drawing.Bitmap(fsimage) ' Bitmapオブジェクトにする
+                fsimage.Dispose()
                 fs.Close()
                 ' リソースを解放する
                 g.Dispose()
                 newimage.Dispose()
+                baseimage.Dispose()
 
             End If
             PictureBox1.Image = bitmp
