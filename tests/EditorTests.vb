@@ -19,7 +19,7 @@ Public Class EditorTests
     <TearDown>
     Public Sub Finish()
         If Not f.IsDisposed Then f.Close()
-        Editor.Form1.jpegarc = 70
+        Editor.Form1.jpegquality = 70
         Directory.Delete(dir, True)
     End Sub
 
@@ -166,7 +166,7 @@ Public Class EditorTests
                                                       DirectCast(d, Editor.Form3).TrackBar1.Value = 20
                                                       DirectCast(d, Editor.Form3).Button2.PerformClick()
                                                   End Sub)
-        Assert.That(Editor.Form1.jpegarc, [Is].EqualTo(70))
+        Assert.That(Editor.Form1.jpegquality, [Is].EqualTo(70))
         Assert.That(f.MenuItem24.Text, [Is].EqualTo("JPEG品質設定[70%](&A)"))
     End Sub
 

@@ -15,7 +15,7 @@ Partial Public Class Form1
     ''' Quality passed to the JPEG encoder. The default of 70 must match the "[70%]" text the
     ''' designer puts on MenuItem24.
     ''' </summary>
-    Public Shared jpegarc As Integer = 70  'JPEG品質指定用public変数
+    Public Shared jpegquality As Integer = 70  'JPEG品質指定用public変数
     ''' <summary>
     ''' Created once per process as an empty temporary file, then overwritten by every resize and
     ''' icon export. It is deleted when the form closes.
@@ -31,20 +31,20 @@ Partial Public Class Form1
     Dim curnt As String = Environment.CurrentDirectory
     Dim sy As Integer = 100
     Dim sx As Integer = 100
-    Public Shared an As Integer
-    Public Shared am As Integer
+    Public Shared imagewidth As Integer
+    Public Shared imageheight As Integer
     ''' <summary>
     ''' True once any picture is loaded; it guards disposing the old image and every toolbar edit.
     ''' </summary>
-    Dim sizec As Boolean = False
-    Dim highquality As String = "High"
+    Dim imageloaded As Boolean = False
+    Dim resizequality As String = "High"
     Public Shared moc As Boolean = False
     Public Shared mox As Integer
     Public Shared moy As Integer
     Public Shared tfnt As Font
     Public Shared ftxt As String
     Dim mojiire As Boolean = False
-    Public Shared extt As Boolean = False
+    Public Shared textentered As Boolean = False
     Public Shared myAssembly As Assembly = Assembly.GetExecutingAssembly()
     ''' <summary>
     ''' Only slots 0, 21 and 22 are filled; 0 holds the text-mode cursor, 21 the window icon and 22
@@ -99,7 +99,7 @@ Partial Public Class Form1
         OpenFileDialog1.ShowDialog()
         If OpenFileDialog1.FileName <> "" Then
             ' The previous image is disposed only after a file was chosen; cancelling keeps it.
-            If sizec Then
+            If imageloaded Then
                 PictureBox1.Image.Dispose()
             End If
             files = OpenFileDialog1.FileName
@@ -112,7 +112,7 @@ Partial Public Class Form1
             MenuItem2.Enabled = True
             MenuItem5.Enabled = True
             MenuItem6.Enabled = True
-            sizec = True
+            imageloaded = True
             Me.PictureBox1.Cursor = Cursors.Cross
             Ren()
         End If
@@ -233,8 +233,8 @@ Partial Public Class Form1
             Me.PictureBox1.SizeMode = PictureBoxSizeMode.AutoSize
         End If
         ' Shared, so the current size is readable outside this form.
-        an = PictureBox1.Image.Size.Width
-        am = PictureBox1.Image.Size.Height
+        imagewidth = PictureBox1.Image.Size.Width
+        imageheight = PictureBox1.Image.Size.Height
     End Function
     ''' <summary>
     ''' Same centring as Ren but relative to the panel's own origin; it leaves the status bar and
@@ -253,8 +253,8 @@ Partial Public Class Form1
         If mijidsp = False Then
             Me.PictureBox1.Location = New Point(0, 0)
         End If
-        an = PictureBox1.Image.Size.Width
-        am = PictureBox1.Image.Size.Height
+        imagewidth = PictureBox1.Image.Size.Width
+        imageheight = PictureBox1.Image.Size.Height
     End Function
     ''' <summary>
     ''' Shows the last opened or saved path; the ICO exports do not change it, so the status keeps
@@ -285,7 +285,7 @@ Partial Public Class Form1
         Dim files() As String
         files = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
         tmpbit = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(files(0))))
-        If sizec Then
+        If imageloaded Then
             PictureBox1.Image.Dispose()
         End If
         PictureBox1.Image = tmpbit
@@ -296,7 +296,7 @@ Partial Public Class Form1
         MenuItem2.Enabled = True
         MenuItem5.Enabled = True
         MenuItem6.Enabled = True
-        sizec = True
+        imageloaded = True
         Me.PictureBox1.Cursor = Cursors.Cross
         Ren()
     End Sub
@@ -307,7 +307,7 @@ Partial Public Class Form1
         ' An empty label means the dialog set no value; otherwise the text must be an integer.
         If Form3.Label2.Text <> "" Then
             Dim LongJPEG As Integer = Convert.ToInt32(Form3.Label2.Text)
-            jpegarc = LongJPEG
+            jpegquality = LongJPEG
             MenuItem24.Text = "JPEG品質設定[" + LongJPEG.ToString + "%](&A)"
         End If
 
@@ -318,8 +318,8 @@ Partial Public Class Form1
     Private Sub gresize()
         Dim resizef As New Form4
         ' Refreshed while the dialog is open, so they hold the current size.
-        an = PictureBox1.Image.Size.Width
-        am = PictureBox1.Image.Size.Height
+        imagewidth = PictureBox1.Image.Size.Width
+        imageheight = PictureBox1.Image.Size.Height
         resizef.ShowDialog()
         If Not (resizef.Label5.Text = "") And Not (resizef.Label6.Text = "") Then
             Dim lon As Integer = Convert.ToInt32(resizef.Label5.Text)
@@ -328,9 +328,9 @@ Partial Public Class Form1
             If lon > 0 And hei > 0 Then
                 Dim newBmp As New Bitmap(lon, hei)
                 Dim g As Graphics = Graphics.FromImage(newBmp)
-                If highquality = "High" Then
+                If resizequality = "High" Then
                     g.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
-                ElseIf highquality = "Low" Then
+                ElseIf resizequality = "Low" Then
                     g.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.Low
                 Else
                     g.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.Bicubic
@@ -369,7 +369,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Form1_SizeChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
-        If sizec Then
+        If imageloaded Then
             Ren_sub()
         End If
     End Sub
@@ -396,7 +396,7 @@ Partial Public Class Form1
     ''' file.
     ''' </summary>
     Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
-        If sizec Then
+        If imageloaded Then
             PictureBox1.Image.Dispose()
         End If
         If System.IO.File.Exists(temp) Then
@@ -408,21 +408,21 @@ Partial Public Class Form1
         MenuItem33.Checked = False
         MenuItem32.Checked = True
         MenuItem31.Checked = False
-        highquality = "Bic"
+        resizequality = "Bic"
     End Sub
 
     Private Sub MenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem31.Click
         MenuItem33.Checked = False
         MenuItem32.Checked = False
         MenuItem31.Checked = True
-        highquality = "High"
+        resizequality = "High"
     End Sub
 
     Private Sub MenuItem33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem33.Click
         MenuItem33.Checked = True
         MenuItem32.Checked = False
         MenuItem31.Checked = False
-        highquality = "Low"
+        resizequality = "Low"
     End Sub
 
     Private Sub MenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem35.Click
@@ -438,7 +438,7 @@ Partial Public Class Form1
     ''' skipped while moc is True.
     ''' </summary>
     Private Sub PictureBox1_enter(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
-        If sizec = True And moc = False Then
+        If imageloaded = True And moc = False Then
             Dim mousecord As New Point
             mousecord = Me.PictureBox1.PointToClient(MousePosition)
             Dim mousex As Integer = mousecord.X
@@ -448,7 +448,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PictureBox1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.MouseLeave
-        If sizec = True And moc = False Then
+        If imageloaded = True And moc = False Then
             Me.StatusBarPanel4.Text = ""
         End If
     End Sub
@@ -473,7 +473,7 @@ Partial Public Class Form1
     ''' opens.
     ''' </summary>
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
-        If sizec = True Then
+        If imageloaded = True Then
             Dim mousecord1 As New Point
             mousecord1 = Me.PictureBox1.PointToClient(MousePosition)
             Dim mousexx As Integer = mousecord1.X
@@ -483,9 +483,9 @@ Partial Public Class Form1
             If mojiire = True Then
                 Dim mojii As New Form5
                 mojii.ShowDialog()
-                ' Form5 must set extt, ftxt and tfnt. tfnt is disposed here, so each stamp needs a
-                ' fresh font, and extt is reset so the next dialog starts cleared.
-                If extt Then
+                ' Form5 must set textentered, ftxt and tfnt. tfnt is disposed here, so each stamp needs
+                ' a fresh font, and textentered is reset so the next dialog starts cleared.
+                If textentered Then
                     Dim fcolor As Brush = New SolidBrush(Drawing.Color.FromArgb(mojii.ColorDialog1.Color.ToArgb()))
                     Dim g As Graphics = Graphics.FromImage(tmpbit)
                     ' Drawn straight into tmpbit; reassigning Image repaints it.
@@ -494,7 +494,7 @@ Partial Public Class Form1
                     fcolor.Dispose()
                     g.Dispose()
                     tfnt.Dispose()
-                    extt = False
+                    textentered = False
                 End If
                 mojii.Dispose()
             End If
@@ -531,7 +531,7 @@ Partial Public Class Form1
             If System.IO.Path.GetExtension(SaveFileDialog1.FileName).ToLowerInvariant() = ".jpg" Then
                 Dim jpgencpr As Imaging.EncoderParameters = New Imaging.EncoderParameters(1)
                 ' The quality is passed as a Long, the type the encoder's Quality parameter takes.
-                Dim ciToJpeg As Imaging.EncoderParameter = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CLng(jpegarc))
+                Dim ciToJpeg As Imaging.EncoderParameter = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CLng(jpegquality))
                 jpgencpr.Param(0) = ciToJpeg
                 Dim info As ImageCodecInfo = GetEncoderInfo("image/jpeg")
                 Dim filein As String = IO.Path.ChangeExtension(files, "jpg")
@@ -553,19 +553,19 @@ Partial Public Class Form1
                 Form2.ShowDialog()
                 Form2.Dispose()
             Case "右90度回転"
-                If sizec Then
+                If imageloaded Then
                     tmpbit.RotateFlip(RotateFlipType.Rotate90FlipNone)
                     PictureBox1.Image = tmpbit
                     Ren()
                 End If
             Case "反転（水平）"
-                If sizec Then
+                If imageloaded Then
                     tmpbit.RotateFlip(RotateFlipType.RotateNoneFlipX)
                     PictureBox1.Image = tmpbit
                     Ren()
                 End If
             Case "反転（垂直）"
-                If sizec Then
+                If imageloaded Then
                     tmpbit.RotateFlip(RotateFlipType.RotateNoneFlipY)
                     PictureBox1.Image = tmpbit
                     Ren()
@@ -583,7 +583,7 @@ Partial Public Class Form1
                     PictureBox1.Cursor = Cursors.Cross
                 End If
             Case "リサイズ"
-                If sizec Then
+                If imageloaded Then
                     gresize()
                 End If
             Case "まとめて変換"

@@ -8,7 +8,7 @@ Public Class Form3
     End Sub
 
     Private Sub Form3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        TrackBar1.Value = Form1.jpegarc
+        TrackBar1.Value = Form1.jpegquality
     End Sub
 
     Private Sub TrackBar1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.ValueChanged

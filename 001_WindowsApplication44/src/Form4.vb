@@ -8,9 +8,9 @@ Public Class Form4
     End Sub
 
     Private Sub Form4_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Label2.Text = Form1.an.ToString + "×" + Form1.am.ToString
-        NumericUpDown1.Value = Form1.an
-        NumericUpDown2.Value = Form1.am
+        Label2.Text = Form1.imagewidth.ToString + "×" + Form1.imageheight.ToString
+        NumericUpDown1.Value = Form1.imagewidth
+        NumericUpDown2.Value = Form1.imageheight
     End Sub
 
     ''' <summary>

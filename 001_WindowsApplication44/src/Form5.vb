@@ -23,7 +23,7 @@ Public Class Form5
         If TextBox1.Text <> "" Then
             Form1.ftxt = TextBox1.Text
             Form1.tfnt = New Font(FontDialog1.Font, FontDialog1.Font.Style)
-            Form1.extt = True
+            Form1.textentered = True
         End If
         Me.Close()
     End Sub
