@@ -107,8 +107,8 @@ Partial Public Class Form1
             tmpbit = New Bitmap(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(files)))
             PictureBox1.Image = tmpbit
             Me.StatusBarPanel2.Text = files
-            Dim files3 As New System.IO.FileInfo(files)
-            Me.StatusBarPanel3.Text = files3.Length.ToString + "Byte"
+            Dim fileinfo As New System.IO.FileInfo(files)
+            Me.StatusBarPanel3.Text = fileinfo.Length.ToString + "Byte"
             MenuItem2.Enabled = True
             MenuItem5.Enabled = True
             MenuItem6.Enabled = True
@@ -165,12 +165,12 @@ Partial Public Class Form1
         Ren()
     End Sub
     'クオリティ用の関数現在jpegでしか使用しない
-    Private Shared Function GetEncoderInfo(ByVal mineType As String) As ImageCodecInfo
+    Private Shared Function GetEncoderInfo(ByVal mimeType As String) As ImageCodecInfo
         Dim j As Integer
         Dim encoders() As ImageCodecInfo
         encoders = ImageCodecInfo.GetImageEncoders()
         For j = 0 To encoders.Length - 1
-            If encoders(j).MimeType = mineType Then
+            If encoders(j).MimeType = mimeType Then
                 Return encoders(j)
             End If
         Next j
@@ -207,7 +207,7 @@ Partial Public Class Form1
     ''' in the 608-wide panel at X 0 gets X = (608 - 400) \ 2 = 104. Integer division drops an odd
     ''' pixel.
     ''' </summary>
-    Private Function Ren() As String
+    Private Sub Ren()
         Dim mijidsp As Boolean = False
         Me.StatusBarPanel1.Text = PictureBox1.Image.Size.Width.ToString + "×" + PictureBox1.Image.Size.Height.ToString
         If Panel1.Size.Width > PictureBox1.Image.Size.Width Then
@@ -235,19 +235,19 @@ Partial Public Class Form1
         ' Shared, so the current size is readable outside this form.
         imagewidth = PictureBox1.Image.Size.Width
         imageheight = PictureBox1.Image.Size.Height
-    End Function
+    End Sub
     ''' <summary>
     ''' Same centring as Ren but relative to the panel's own origin; it leaves the status bar and
     ''' SizeMode alone. It is used on form resize.
     ''' </summary>
-    Private Function Ren_sub() As String
+    Private Sub Ren_sub()
         Dim mijidsp As Boolean = False
         If Panel1.Size.Width > PictureBox1.Image.Size.Width Then
-            Me.PictureBox1.Location = New Point(0 + (Panel1.Size.Width - PictureBox1.Image.Size.Width) \ 2, 0)
+            Me.PictureBox1.Location = New Point((Panel1.Size.Width - PictureBox1.Image.Size.Width) \ 2, 0)
             mijidsp = True
         End If
         If Panel1.Size.Height > PictureBox1.Image.Size.Height Then
-            Me.PictureBox1.Location = New Point(0 + Math.Max(0, (Panel1.Size.Width - PictureBox1.Image.Size.Width) \ 2), 0 + (Panel1.Size.Height - PictureBox1.Image.Size.Height) \ 2)
+            Me.PictureBox1.Location = New Point(Math.Max(0, (Panel1.Size.Width - PictureBox1.Image.Size.Width) \ 2), (Panel1.Size.Height - PictureBox1.Image.Size.Height) \ 2)
             mijidsp = True
         End If
         If mijidsp = False Then
@@ -255,16 +255,16 @@ Partial Public Class Form1
         End If
         imagewidth = PictureBox1.Image.Size.Width
         imageheight = PictureBox1.Image.Size.Height
-    End Function
+    End Sub
     ''' <summary>
     ''' Shows the last opened or saved path; the ICO exports do not change it, so the status keeps
     ''' the loaded file.
     ''' </summary>
-    Private Function Ren_file() As String
+    Private Sub Ren_file()
         Me.StatusBarPanel2.Text = files
-        Dim files3 As New System.IO.FileInfo(files)
-        Me.StatusBarPanel3.Text = files3.Length.ToString + "Byte"
-    End Function
+        Dim fileinfo As New System.IO.FileInfo(files)
+        Me.StatusBarPanel3.Text = fileinfo.Length.ToString + "Byte"
+    End Sub
     Private Sub MenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
         System.Diagnostics.Process.Start("http://imagetool.example/")
     End Sub
@@ -291,8 +291,8 @@ Partial Public Class Form1
         PictureBox1.Image = tmpbit
         Me.StatusBarPanel2.Text = files(0)
         Me.files = files(0)
-        Dim files3 As New System.IO.FileInfo(files(0))
-        Me.StatusBarPanel3.Text = files3.Length.ToString + "Byte"
+        Dim fileinfo As New System.IO.FileInfo(files(0))
+        Me.StatusBarPanel3.Text = fileinfo.Length.ToString + "Byte"
         MenuItem2.Enabled = True
         MenuItem5.Enabled = True
         MenuItem6.Enabled = True
@@ -306,9 +306,9 @@ Partial Public Class Form1
         Form3.ShowDialog()
         ' An empty label means the dialog set no value; otherwise the text must be an integer.
         If Form3.Label2.Text <> "" Then
-            Dim LongJPEG As Integer = Convert.ToInt32(Form3.Label2.Text)
-            jpegquality = LongJPEG
-            MenuItem24.Text = "JPEG品質設定[" + LongJPEG.ToString + "%](&A)"
+            Dim quality As Integer = Convert.ToInt32(Form3.Label2.Text)
+            jpegquality = quality
+            MenuItem24.Text = "JPEG品質設定[" + quality.ToString + "%](&A)"
         End If
 
     End Sub
@@ -322,11 +322,11 @@ Partial Public Class Form1
         imageheight = PictureBox1.Image.Size.Height
         resizef.ShowDialog()
         If Not (resizef.Label5.Text = "") And Not (resizef.Label6.Text = "") Then
-            Dim lon As Integer = Convert.ToInt32(resizef.Label5.Text)
+            Dim wid As Integer = Convert.ToInt32(resizef.Label5.Text)
             Dim hei As Integer = Convert.ToInt32(resizef.Label6.Text)
             ' Zero or negative sizes leave the image unchanged.
-            If lon > 0 And hei > 0 Then
-                Dim newBmp As New Bitmap(lon, hei)
+            If wid > 0 And hei > 0 Then
+                Dim newBmp As New Bitmap(wid, hei)
                 Dim g As Graphics = Graphics.FromImage(newBmp)
                 If resizequality = "High" Then
                     g.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
@@ -337,7 +337,7 @@ Partial Public Class Form1
                 End If
                 ' Must run before the next lines dispose the old image, which is the same object
                 ' as tmpbit.
-                g.DrawImage(tmpbit, 0, 0, lon, hei)
+                g.DrawImage(tmpbit, 0, 0, wid, hei)
                 tmpbit = newBmp
                 PictureBox1.Image.Dispose()
                 PictureBox1.Image = tmpbit
@@ -368,7 +368,7 @@ Partial Public Class Form1
         g.Dispose()
     End Sub
 
-    Private Sub Form1_SizeChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         If imageloaded Then
             Ren_sub()
         End If
@@ -395,7 +395,7 @@ Partial Public Class Form1
     ''' Runs on Closed, after the window is gone; releases the picture and removes the temporary
     ''' file.
     ''' </summary>
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
+    Private Sub Form1_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         If imageloaded Then
             PictureBox1.Image.Dispose()
         End If
@@ -437,13 +437,10 @@ Partial Public Class Form1
     ''' With AutoSize the box is unscaled, so client coordinates equal image pixels. The display is
     ''' skipped while moc is True.
     ''' </summary>
-    Private Sub PictureBox1_enter(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
+    Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
         If imageloaded = True And moc = False Then
-            Dim mousecord As New Point
-            mousecord = Me.PictureBox1.PointToClient(MousePosition)
-            Dim mousex As Integer = mousecord.X
-            Dim mousey As Integer = mousecord.Y
-            Me.StatusBarPanel4.Text = mousex.ToString + "," + mousey.ToString
+            Dim mousecord As Point = Me.PictureBox1.PointToClient(MousePosition)
+            Me.StatusBarPanel4.Text = mousecord.X.ToString + "," + mousecord.Y.ToString
         End If
     End Sub
 
@@ -474,19 +471,16 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         If imageloaded = True Then
-            Dim mousecord1 As New Point
-            mousecord1 = Me.PictureBox1.PointToClient(MousePosition)
-            Dim mousexx As Integer = mousecord1.X
-            Dim mouseyy As Integer = mousecord1.Y
-            mox = mousexx
-            moy = mouseyy
+            Dim mousecord As Point = Me.PictureBox1.PointToClient(MousePosition)
+            mox = mousecord.X
+            moy = mousecord.Y
             If mojiire = True Then
                 Dim mojii As New Form5
                 mojii.ShowDialog()
                 ' Form5 must set textentered, ftxt and tfnt. tfnt is disposed here, so each stamp needs
                 ' a fresh font, and textentered is reset so the next dialog starts cleared.
                 If textentered Then
-                    Dim fcolor As Brush = New SolidBrush(Drawing.Color.FromArgb(mojii.ColorDialog1.Color.ToArgb()))
+                    Dim fcolor As Brush = New SolidBrush(mojii.ColorDialog1.Color)
                     Dim g As Graphics = Graphics.FromImage(tmpbit)
                     ' Drawn straight into tmpbit; reassigning Image repaints it.
                     g.DrawString(ftxt, tfnt, fcolor, mox, moy)
@@ -534,7 +528,6 @@ Partial Public Class Form1
                 Dim ciToJpeg As Imaging.EncoderParameter = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CLng(jpegquality))
                 jpgencpr.Param(0) = ciToJpeg
                 Dim info As ImageCodecInfo = GetEncoderInfo("image/jpeg")
-                Dim filein As String = IO.Path.ChangeExtension(files, "jpg")
                 tmpbit.Save(SaveFileDialog1.FileName, info, jpgencpr)
                 files = SaveFileDialog1.FileName
             End If
