@@ -13,23 +13,23 @@ Public Class Form1
 
     End Sub
 
-    Private save As String = [String].Empty
-    Private zoom As String = [String].Empty
+    Private save As String = String.Empty
+    Private zoom As String = String.Empty
     ''' <summary>
-    ''' st stays Nothing until CheckBox1 changes; &amp; treats Nothing as an empty string, so no
-    ''' prefix is added.
+    ''' prefix stays Nothing until CheckBox1 changes; &amp; treats Nothing as an empty string, so
+    ''' no prefix is added.
     ''' </summary>
-    Private st As String
+    Private prefix As String
     Private ls As String
     Private gsize As Integer
     ''' <summary>
     ''' 70 matches TrackBar1.Value and the "70%" shown in TextBox1.
     ''' </summary>
-    Private jpegarc As Integer = 70
+    Private jpegquality As Integer = 70
     ''' <summary>
     ''' "High" matches RadioButton9, which is checked by default.
     ''' </summary>
-    Private highquality As String = "High"
+    Private resizequality As String = "High"
 
     Private savef As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal)
     ''' <summary>
@@ -47,7 +47,7 @@ Public Class Form1
         Me.TextBox2.Text = savef
     End Sub
 
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+    Private Sub Form1_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         If File.Exists(temp) Then
             '前回の一時ファイルを削除
             File.Delete(temp)
@@ -85,7 +85,7 @@ Public Class Form1
 
     Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
         TextBox1.Text = TrackBar1.Value.ToString & "%"
-        jpegarc = TrackBar1.Value
+        jpegquality = TrackBar1.Value
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -113,25 +113,21 @@ Public Class Form1
         Dim fileName As String() = _
             CType(e.Data.GetData(DataFormats.FileDrop, True), String())
 
-        Dim i As Integer 'ドロップのカウント
-        i = 0
         '複数のファイルをドロップした時の対策
-        Dim count As Integer
+        Dim count As Integer 'ドロップのカウント
         For count = 0 To fileName.Length() - 1
             '画像のみを読み込むようにする
-            If Regex.IsMatch(fileName(i), "\.(bmp|jpg|gif|bmp|jpeg|png)$", RegexOptions.IgnoreCase) Then
-                Me.StatusBarPanel2.Text = "画像検出：" & fileName(i)
-                Me.ListBox3.Items.Add(fileName(i))
+            If Regex.IsMatch(fileName(count), "\.(bmp|jpg|gif|bmp|jpeg|png)$", RegexOptions.IgnoreCase) Then
+                Me.StatusBarPanel2.Text = "画像検出：" & fileName(count)
+                Me.ListBox3.Items.Add(fileName(count))
                 Me.StatusBarPanel2.Text = "検出完了"
             End If
-            i += 1
         Next
         Me.ListBox3.Refresh()
 
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim select_count As Integer
-        Dim count As Integer = 0
         select_count = ListBox3.Items.Count 'リストの全体数取得
         If select_count = 0 Then
             '変換項目がない場合
@@ -140,25 +136,23 @@ Public Class Form1
             Exit Sub
         End If
         For i2 As Integer = 0 To ListBox3.Items.Count - 1
-            count = count + 1
             ' Counts the files left, for the status text. With 3 files it shows 2, 1, 0.
             select_count = select_count - 1
             '変換を行う
-            Me.ListBox3.SetSelected(count - 1, True)
+            Me.ListBox3.SetSelected(i2, True)
             Dim loadfile As String = Me.ListBox3.Text
             ' メモリ上のコピーから読み込み、元ファイルに上書き保存できるようにする
             Dim bitmp As System.Drawing.Bitmap = _
             New System.Drawing.Bitmap(New MemoryStream(File.ReadAllBytes(loadfile)))
             Dim sname As String = Path.GetFileName(loadfile) '先頭追加ファイル名
-            Dim n As String = Path.GetDirectoryName(loadfile) '変換ファイルの所在
-            Dim adir As String '保存先ディレクトリ
+            Dim savepath As String '保存先のパス
             If System.IO.Directory.Exists(TextBox2.Text) Then
                 '指定ディレクトリが存在していた場合
-                adir = Path.Combine(TextBox2.Text, st & sname)
+                savepath = Path.Combine(TextBox2.Text, prefix & sname)
             Else
                 '指定ディレクトリが存在しない場合は作成する
                 Directory.CreateDirectory(TextBox2.Text)
-                adir = Path.Combine(TextBox2.Text, st & sname)
+                savepath = Path.Combine(TextBox2.Text, prefix & sname)
             End If
 
             ' 元画像をPictureBoxに表示(選択で読み込んだプレビューは解放)
@@ -168,7 +162,7 @@ Public Class Form1
             PictureBox1.Image = bitmp
 
             ' For example, photo.jpeg with save = "png" becomes photo.png in the chosen folder.
-            Dim yuhi As String = Path.ChangeExtension(adir, save) '拡張子変換
+            Dim savefile As String = Path.ChangeExtension(savepath, save) '拡張子変換
             ' 新しい大きさの画像を作成する
             If gsize > 1 Then
                 'リサイズを行う
@@ -178,38 +172,38 @@ Public Class Form1
                 Dim newh As Integer
                 Dim neww As Integer
                 If gsize = 2 Then
-                    neww = Int(baseimage.Size.Width * 2)
-                    newh = Int(baseimage.Size.Height * 2)
+                    neww = baseimage.Size.Width * 2
+                    newh = baseimage.Size.Height * 2
                 ElseIf gsize = 3 Then
                     ' Int truncates. For a 1001x667 image, half gives 500x333 and a third gives
                     ' 333x222. An image under 2 (or 3) pixels wide or high gives 0, which Bitmap
                     ' does not accept.
-                    neww = Convert.ToInt32(Int(baseimage.Size.Width / 2))
-                    newh = Convert.ToInt32(Int(baseimage.Size.Height / 2))
+                    neww = Int(baseimage.Size.Width / 2)
+                    newh = Int(baseimage.Size.Height / 2)
                 ElseIf gsize = 4 Then
-                    neww = Convert.ToInt32(Int(baseimage.Size.Width / 3))
-                    newh = Convert.ToInt32(Int(baseimage.Size.Height / 3))
+                    neww = Int(baseimage.Size.Width / 3)
+                    newh = Int(baseimage.Size.Height / 3)
                 End If
-                Me.StatusBarPanel2.Text = "リサイズ中(1/3) " & baseimage.Size.Width.ToString() & "x" & baseimage.Size.Height.ToString() & " -> " & neww.ToString() & "x" & newh.ToString() & ""
+                Me.StatusBarPanel2.Text = "リサイズ中(1/3) " & baseimage.Size.Width.ToString() & "x" & baseimage.Size.Height.ToString() & " -> " & neww.ToString() & "x" & newh.ToString()
                 Dim newimage As New System.Drawing.Bitmap(neww, newh)
                 Dim g As Graphics = Graphics.FromImage(newimage)
 
                 '画質選択
-                If highquality = "High" Then
+                If resizequality = "High" Then
                     g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-                ElseIf highquality = "Low" Then
+                ElseIf resizequality = "Low" Then
                     g.InterpolationMode = Drawing2D.InterpolationMode.Low
                 Else
                     g.InterpolationMode = Drawing2D.InterpolationMode.Bicubic
                 End If
 
                 ' 新しい大きさで描画する
-                Me.StatusBarPanel2.Text = "リサイズ中(2/3) " & baseimage.Size.Width.ToString() & "x" & baseimage.Size.Height.ToString() & " -> " & neww.ToString() & "x" & newh.ToString() & ""
+                Me.StatusBarPanel2.Text = "リサイズ中(2/3) " & baseimage.Size.Width.ToString() & "x" & baseimage.Size.Height.ToString() & " -> " & neww.ToString() & "x" & newh.ToString()
                 g.DrawImage(bitmp, 0, 0, neww, newh)
 
                 ' ファイルに書き出す	' BMPにする
                 newimage.Save(temp, System.Drawing.Imaging.ImageFormat.Bmp)
-                Me.StatusBarPanel2.Text = "リサイズ中(3/3) " & baseimage.Size.Width.ToString() & "x" & baseimage.Size.Height.ToString() & " -> " & neww.ToString() & "x" & newh.ToString() & ""
+                Me.StatusBarPanel2.Text = "リサイズ中(3/3) " & baseimage.Size.Width.ToString() & "x" & baseimage.Size.Height.ToString() & " -> " & neww.ToString() & "x" & newh.ToString()
                 ' The resized image goes through the temp BMP and is copied into a new Bitmap.
                 ' That way bitmp depends neither on newimage, disposed below, nor on fs, closed
                 ' next.
@@ -228,21 +222,21 @@ Public Class Form1
             ' save must be exactly png, jpg, gif or bmp, as listed in ListBox1. Any other value
             ' writes nothing.
             If save = "png" Then
-                bitmp.Save(yuhi, System.Drawing.Imaging.ImageFormat.Png)
+                bitmp.Save(savefile, System.Drawing.Imaging.ImageFormat.Png)
             ElseIf save = "jpg" Then
                 '品質パラメータと品質を残す・・みたいな記述だろう(詳細不明)
                 Dim ep As New System.Drawing.Imaging.EncoderParameters(1)
                 Dim ep0 As New System.Drawing.Imaging.EncoderParameter( _
-            System.Drawing.Imaging.Encoder.Quality, CLng(jpegarc))
+            System.Drawing.Imaging.Encoder.Quality, CLng(jpegquality))
                 ep.Param(0) = ep0
 
-                Dim cinformations As System.Drawing.Imaging.ImageCodecInfo = _
+                Dim info As System.Drawing.Imaging.ImageCodecInfo = _
             GetEncoderInfo("image/jpeg")
-                bitmp.Save(yuhi, cinformations, ep)
+                bitmp.Save(savefile, info, ep)
             ElseIf save = "gif" Then
-                bitmp.Save(yuhi, System.Drawing.Imaging.ImageFormat.Gif)
+                bitmp.Save(savefile, System.Drawing.Imaging.ImageFormat.Gif)
             ElseIf save = "bmp" Then
-                bitmp.Save(yuhi, System.Drawing.Imaging.ImageFormat.Bmp)
+                bitmp.Save(savefile, System.Drawing.Imaging.ImageFormat.Bmp)
             End If
             Me.StatusBarPanel1.Text = "変換中"
             Me.StatusBarPanel2.Text = "[あと" & select_count.ToString & "]" & loadfile & "を変換中"
@@ -256,12 +250,12 @@ Public Class Form1
     ''' <summary>
     ''' Returns Nothing when no installed encoder has this MIME type.
     ''' </summary>
-    Private Shared Function GetEncoderInfo(ByVal mineType As String) As System.Drawing.Imaging.ImageCodecInfo
-        Dim encordes As System.Drawing.Imaging.ImageCodecInfo()
-        encordes = System.Drawing.Imaging.ImageCodecInfo.GetImageEncoders()
-        For Each informatinos As System.Drawing.Imaging.ImageCodecInfo In encordes
-            If informatinos.MimeType = mineType Then
-                Return informatinos
+    Private Shared Function GetEncoderInfo(ByVal mimeType As String) As System.Drawing.Imaging.ImageCodecInfo
+        Dim encoders As System.Drawing.Imaging.ImageCodecInfo()
+        encoders = System.Drawing.Imaging.ImageCodecInfo.GetImageEncoders()
+        For Each info As System.Drawing.Imaging.ImageCodecInfo In encoders
+            If info.MimeType = mimeType Then
+                Return info
             End If
         Next
         Return Nothing '該当するイメージコーデックが見つからなかった時
@@ -276,23 +270,23 @@ Public Class Form1
         If dispo = True Then
             PictureBox1.Image.Dispose()
         End If
-        Dim sb As System.Drawing.Bitmap = _
-        New System.Drawing.Bitmap(Me.ListBox3.Text.ToString)
-        Me.PictureBox1.Image = sb
+        Dim preview As System.Drawing.Bitmap = _
+        New System.Drawing.Bitmap(Me.ListBox3.Text)
+        Me.PictureBox1.Image = preview
         PictureBox1.Refresh()
         dispo = True
     End Sub
     '品質
     Private Sub RadioButton9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton9.CheckedChanged
-        highquality = "High"
+        resizequality = "High"
     End Sub
 
     Private Sub RadioButton10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton10.CheckedChanged
-        highquality = "Bicubic"
+        resizequality = "Bicubic"
     End Sub
 
     Private Sub RadioButton11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton11.CheckedChanged
-        highquality = "Low"
+        resizequality = "Low"
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -301,9 +295,9 @@ Public Class Form1
 
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         If CheckBox1.Checked Then
-            st = "s"
+            prefix = "s"
         Else
-            st = ""
+            prefix = ""
         End If
     End Sub
 
