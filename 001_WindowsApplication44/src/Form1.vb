@@ -208,25 +208,25 @@ Partial Public Class Form1
     ''' pixel.
     ''' </summary>
     Private Sub Ren()
-        Dim mijidsp As Boolean = False
+        Dim placed As Boolean = False
         Me.StatusBarPanel1.Text = PictureBox1.Image.Size.Width.ToString + "×" + PictureBox1.Image.Size.Height.ToString
         If Panel1.Size.Width > PictureBox1.Image.Size.Width Then
             Me.PictureBox1.Location = New Point(Panel1.Location.X + (Panel1.Size.Width - PictureBox1.Image.Size.Width) \ 2, Panel1.Location.Y)
-            mijidsp = True
+            placed = True
         End If
         If Panel1.Size.Height > PictureBox1.Image.Size.Height Then
             Me.PictureBox1.Location = New Point((Panel1.Location.X + Math.Max(0, (Panel1.Size.Width - PictureBox1.Image.Size.Width) \ 2)), (Panel1.Location.Y + (Panel1.Size.Height - PictureBox1.Image.Size.Height) \ 2))
-            mijidsp = True
+            placed = True
         End If
         ' Only when both dimensions exceed the panel; one larger dimension is already handled
         ' above.
         If Panel1.Size.Height < PictureBox1.Image.Size.Height And Panel1.Size.Width < PictureBox1.Image.Size.Width Then
             Me.PictureBox1.Location = New Point(0, 0)
-            mijidsp = True
+            placed = True
         End If
         ' Reached when no branch applied, e.g. one side equal to the panel. Shrinking to 0 under
         ' Normal and switching back to AutoSize forces the box to re-fit the image.
-        If mijidsp = False Then
+        If placed = False Then
             Me.PictureBox1.SizeMode = PictureBoxSizeMode.Normal
             Me.PictureBox1.Size = New Size(0, 0)
             Me.PictureBox1.Location = New Point(0, 0)
@@ -241,16 +241,16 @@ Partial Public Class Form1
     ''' SizeMode alone. It is used on form resize.
     ''' </summary>
     Private Sub Ren_sub()
-        Dim mijidsp As Boolean = False
+        Dim placed As Boolean = False
         If Panel1.Size.Width > PictureBox1.Image.Size.Width Then
             Me.PictureBox1.Location = New Point((Panel1.Size.Width - PictureBox1.Image.Size.Width) \ 2, 0)
-            mijidsp = True
+            placed = True
         End If
         If Panel1.Size.Height > PictureBox1.Image.Size.Height Then
             Me.PictureBox1.Location = New Point(Math.Max(0, (Panel1.Size.Width - PictureBox1.Image.Size.Width) \ 2), (Panel1.Size.Height - PictureBox1.Image.Size.Height) \ 2)
-            mijidsp = True
+            placed = True
         End If
-        If mijidsp = False Then
+        If placed = False Then
             Me.PictureBox1.Location = New Point(0, 0)
         End If
         imagewidth = PictureBox1.Image.Size.Width
